@@ -1,0 +1,103 @@
+Option Strict On
+Option Explicit On
+
+
+
+<Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "10.0.0.0"),  _
+ Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+Partial Friend NotInheritable Class Settings
+    Inherits Global.System.Configuration.ApplicationSettingsBase
+    
+    Private Shared defaultInstance As Settings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New Settings()),Settings)
+    
+#Region "My.Settings Auto-Save Functionality"
+Private Shared addedHandler As Boolean
+
+Private Shared addedHandlerLockObject As New Object
+
+<Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
+    If My.Application.SaveMySettingsOnExit Then
+        My.Settings.Save()
+    End If
+End Sub
+#End Region
+    
+    Public Shared ReadOnly Property [Default]() As Settings
+        Get
+            
+           If Not addedHandler Then
+                SyncLock addedHandlerLockObject
+                    If Not addedHandler Then
+                        AddHandler My.Application.Shutdown, AddressOf AutoSaveSettings
+                        addedHandler = True
+                    End If
+                End SyncLock
+            End If
+            Return defaultInstance
+        End Get
+    End Property
+    
+    <Global.System.Configuration.UserScopedSettingAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Configuration.DefaultSettingValueAttribute("25")>  _
+    Public Property MasterClock() As String
+        Get
+            Return CType(Me("MasterClock"),String)
+        End Get
+        Set
+            Me("MasterClock") = value
+        End Set
+    End Property
+    
+    <Global.System.Configuration.UserScopedSettingAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Configuration.DefaultSettingValueAttribute("1000")>  _
+    Public Property Freqency() As String
+        Get
+            Return CType(Me("Freqency"),String)
+        End Get
+        Set
+            Me("Freqency") = value
+        End Set
+    End Property
+    
+    <Global.System.Configuration.UserScopedSettingAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Configuration.DefaultSettingValueAttribute("100")>  _
+    Public Property WaitTime() As String
+        Get
+            Return CType(Me("WaitTime"),String)
+        End Get
+        Set
+            Me("WaitTime") = value
+        End Set
+    End Property
+    
+    <Global.System.Configuration.UserScopedSettingAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Configuration.DefaultSettingValueAttribute("<402100><100100><4044324000>")>  _
+    Public Property TestData() As String
+        Get
+            Return CType(Me("TestData"),String)
+        End Get
+        Set
+            Me("TestData") = value
+        End Set
+    End Property
+End Class
+
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.PCmeasure.Settings
+            Get
+                Return Global.PCmeasure.Settings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
