@@ -11,6 +11,7 @@ Partial Friend NotInheritable Class Settings
     Private Shared defaultInstance As Settings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New Settings()),Settings)
     
 #Region "My.Settings Auto-Save Functionality"
+#If _MyType = "WindowsForms" Then
 Private Shared addedHandler As Boolean
 
 Private Shared addedHandlerLockObject As New Object
@@ -21,11 +22,13 @@ Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal 
         My.Settings.Save()
     End If
 End Sub
+#End If
 #End Region
     
     Public Shared ReadOnly Property [Default]() As Settings
         Get
             
+#If _MyType = "WindowsForms" Then
            If Not addedHandler Then
                 SyncLock addedHandlerLockObject
                     If Not addedHandler Then
@@ -34,6 +37,7 @@ End Sub
                     End If
                 End SyncLock
             End If
+#End If
             Return defaultInstance
         End Get
     End Property

@@ -353,6 +353,32 @@ Namespace PCMeasurement
 
         End Sub
 
+        Private Sub ReadDataViaBulkTransfer()
+
+            ' Purpose: Starts a Bulk IN read on another thread. GetReceivedBulkData gets the data
+            ' when the read completes.
+            ' Accepts: None.
+            ' Returns: None.
+
+            Dim BytesToRead As UInt32 = 1024
+            Dim Buffer() As Byte = Nothing
+            Dim BytesRead As UInt32
+            Dim Success As Boolean
+
+            Try
+                Dim MyReadFromDeviceDelegate As New ReadFromDeviceDelegate(AddressOf myWinUsbDevice.ReadViaBulkTransfer)
+
+                ' *** API function ***
+                ' WinUsb_ReadPipe
+                MyReadFromDeviceDelegate.BeginInvoke(myWinUsbDevice.myDevInfo.bulkInPipe, BytesToRead, Buffer, BytesRead, Success, _
+                                                     New AsyncCallback(AddressOf GetReceivedBulkData), MyReadFromDeviceDelegate)
+
+            Catch ex As Exception
+                Throw
+            End Try
+
+        End Sub
+
 
         ''' <summary>
         ''' Runs on the thread that completes the asynchronous read, so form updates go through
@@ -688,12 +714,12 @@ Namespace PCMeasurement
                         Me.波高演算(receiveData)
                     Case enum画面.フィルタ特性計測
                         Select Case stsフィルタ特性計測状態
-                            Case enumフィルタ特性計測状態.位相計測
+                            Case enumフィルタ特性計測状態.位相差計測
                                 ' The same 8-space padding is applied for the phase reply.
                                 Me.位相差計測受信(receiveData + Space(8))
-                            Case enumフィルタ特性計測状態.入力振幅計測
+                            Case enumフィルタ特性計測状態.フィルタ入力電圧測定
                                 Me.フィルタ入力電圧計測受信(receiveData)
-                            Case enumフィルタ特性計測状態.出力振幅計測
+                            Case enumフィルタ特性計測状態.フィルタ出力電圧測定
                                 Me.フィルタ出力電圧計測受信(receiveData)
                             Case Else
                                 stsフィルタ特性計測状態 = enumフィルタ特性計測状態.計測スタンバイ
@@ -786,7 +812,7 @@ Namespace PCMeasurement
                     strSendMessage = strSendMessage & IIf(chkTriangle.Checked, "2", "0").ToString & "><10"
                     ' Right keeps only the last four hex digits, so the wait time is sent as its
                     ' low 16 bits.
-                    strSendMessage = strSendMessage & Right("0000" & Hex(CInt(txtWaitTimeToControl.Text)), 4) & ">"
+                    strSendMessage = strSendMessage & Microsoft.VisualBasic.Right("0000" & Hex(CInt(txtWaitTimeToControl.Text)), 4) & ">"
                 Else
 
                     strSendMessage = ""
@@ -832,7 +858,7 @@ Namespace PCMeasurement
                 strSendMessage = "<7F><10"
                 ' The wait value is truncated to its low four hex digits in the same way as the
                 ' control wait time.
-                strSendMessage = strSendMessage & Right("0000" & Hex(CInt(txt計測待機.Text)), 4) & "><70>"
+                strSendMessage = strSendMessage & Microsoft.VisualBasic.Right("0000" & Hex(CInt(txt計測待機.Text)), 4) & "><70>"
                 txt周波数計測送信コマンド.Text = strSendMessage
 
             Catch ex As Exception
