@@ -1,24 +1,5 @@
-Imports PCmeasure.PCMeasurement
-
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
-''' <summary>
-''' The form as TransistorMeasureMain starts it: created, shown, so that Load runs.
-''' </summary>
 Public Class FormTests
-    Implements IDisposable
-
-    Friend ReadOnly Form As frmMain
-
-    Public Sub New()
-        Form = New frmMain()
-        Form.Show()
-        Application.DoEvents()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Dispose()
-    End Sub
+    Inherits FormFixture
 
     <Fact>
     Public Sub WindowOpensWithTheSettingsAndBothGraphs()
