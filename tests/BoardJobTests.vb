@@ -100,6 +100,11 @@ Public Class BoardJobTests
 
         Assert.Equal("<300320>", Form.txtResultValue.Text)
 
+        ' A command the board does not answer: the read times out.
+        Form.txtTestSendData.Text = "<402000>"
+        Form.cmdTestSend.PerformClick()
+        PumpUntil(Function() Form.lstResults.Items.Contains("The attempt to read bulk data has failed."))
+
         Form.btnResultClear.PerformClick()
         Form.btnResultValueClear.PerformClick()
         Assert.Equal(0, Form.lstResults.Items.Count)

@@ -16,6 +16,13 @@ Public Class DeviceNotificationTests
 
     <Fact>
     Public Sub DetachDisablesAndAttachEnablesTheCommands()
+        SimulatedBoard.Detach()
+        Try
+            Click(Form.TabPage1, Form.cmd正弦波出力)
+            Assert.Equal("デバイスが見つかりませんでした.", LastResult())
+        Finally
+            SimulatedBoard.Attach()
+        End Try
         Click(Form.TabPage1, Form.cmd正弦波出力)
         Try
             SimulatedBoard.Detach()
