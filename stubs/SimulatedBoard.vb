@@ -33,9 +33,8 @@ Friend NotInheritable Class SimulatedBoard
     ''' <summary>The 28-bit frequency word in force, and every one written, in order.</summary>
     Friend Shared FrequencyWord As Integer
     Friend Shared ReadOnly FrequencySettings As New List(Of Integer)
-    ''' <summary>Control word bits: RESET stops the output, MODE makes it a triangle.</summary>
+    ''' <summary>The control word's RESET bit: the output is stopped.</summary>
     Friend Shared Stopped As Boolean
-    Friend Shared Triangle As Boolean
     ''' <summary>Windows registered for device notifications, by notification handle.</summary>
     Friend Shared ReadOnly NotifiedWindows As New Dictionary(Of IntPtr, IntPtr)
 
@@ -94,7 +93,6 @@ Friend NotInheritable Class SimulatedBoard
     Private Shared Sub WriteAd9833(ByVal word As Integer)
         If (word And &HC000) = 0 Then
             Stopped = (word And &H100) <> 0
-            Triangle = (word And &H2) <> 0
             frequencyLowBits = -1
         ElseIf (word And &HC000) = &H4000 Then
             If frequencyLowBits < 0 Then
