@@ -29,6 +29,9 @@ Public Class BoardJobTests
     <Fact>
     Public Sub FrequencyMeasurementFindsTheOutputFrequency()
         Click(Form.TabPage1, Form.cmd正弦波出力)
+        Dim command As String = Form.txt周波数計測送信コマンド.Text
+        Form.txt計測待機.Text = ""
+        Assert.Equal(command, Form.txt周波数計測送信コマンド.Text)
         Form.txt計測結果.Text = ""
 
         Click(Form.TabPage2, Form.cmd周波数計測開始)
@@ -47,6 +50,18 @@ Public Class BoardJobTests
 
         Assert.Equal("データなし", Form.txt計測結果.Text)
         Assert.Equal("データなし", Form.txtHex最多.Text)
+
+        ' At 10 MHz every period counts 2, which lies in no plotted bin.
+        Form.chkReset.Checked = False
+        Form.txtFreq.Text = "10000000"
+        Click(Form.TabPage1, Form.cmd正弦波出力)
+        Form.txt計測結果.Text = ""
+        Form.txtHex最多.Text = ""
+        Click(Form.TabPage2, Form.cmd周波数計測開始)
+        PumpUntil(Function() Form.txt計測結果.Text <> "")
+
+        Assert.Equal("データなし", Form.txt計測結果.Text)
+        Assert.Equal("データなし", Form.txtHex最多.Text)
     End Sub
 
     <Fact>
@@ -60,6 +75,12 @@ Public Class BoardJobTests
         Assert.Equal("0320", Form.txt波高ResultHex.Text)
         Dim a As Double = 0.00000017941680096696338, b As Double = 0.0029669621273166803, c As Double = 0.09703285845588233
         Assert.Equal((a * 800 ^ 2 + b * 800 + c).ToString("##0.000"), Form.txt波高Result.Text)
+
+        Form.chkPRSET.Checked = True
+        Form.txtPRESTIME.Text = "100"
+        Assert.Equal("<508><500><100064><30>", Form.txt波高Send.Text)
+        Form.txtPRESTIME.Text = ""
+        Assert.Equal("<508><500><100064><30>", Form.txt波高Send.Text)
     End Sub
 
     <Fact>
@@ -84,6 +105,14 @@ Public Class BoardJobTests
 
         Form.btnGraphClear.PerformClick()
         Assert.Equal(0, pane.CurveList.Count)
+
+        ' Empty text, and a lower limit of 0 that would never grow, get a message and no sweep.
+        Form.Controls.Find("txt下限周波数", True)(0).Text = ""
+        Assert.Equal("計測に失敗しました。", ClickAndCloseMessage(Form.TabPage4, Form.cmdフィルタ特性計測開始))
+        Form.Controls.Find("txt下限周波数", True)(0).Text = "0"
+        Assert.Equal("計測に失敗しました。", ClickAndCloseMessage(Form.TabPage4, Form.cmdフィルタ特性計測開始))
+        Assert.Equal(0, pane.CurveList.Count)
+        Assert.True(Form.cmdフィルタ特性計測開始.Enabled)
     End Sub
 
     <Fact>

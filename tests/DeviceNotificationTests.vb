@@ -20,6 +20,11 @@ Public Class DeviceNotificationTests
         Try
             Click(Form.TabPage1, Form.cmd正弦波出力)
             Assert.Equal("デバイスが見つかりませんでした.", LastResult())
+            ' No reply comes, so the measurements give the buttons back and a sweep stops.
+            Click(Form.TabPage2, Form.cmd周波数計測開始)
+            Assert.All(CommandButtons(), Sub(b) Assert.True(b.Enabled))
+            Click(Form.TabPage4, Form.cmdフィルタ特性計測開始)
+            Assert.EndsWith("計測に失敗したので処理を中断しました。", Form.txtResultValue.Text)
         Finally
             SimulatedBoard.Attach()
         End Try

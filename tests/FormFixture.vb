@@ -33,6 +33,21 @@ Public MustInherit Class FormFixture
         button.PerformClick()
     End Sub
 
+    ''' <summary>Clicks as Click does and closes the message box that shows; returns its title.</summary>
+    Friend Function ClickAndCloseMessage(ByVal tab As TabPage, ByVal button As Button) As String
+        Dim title As String = Nothing
+        Using closer As New Timer With {.Interval = 100}
+            AddHandler closer.Tick, Sub()
+                                        For Each shown As Form In Application.OpenForms
+                                            If shown IsNot Form Then title = shown.Text : shown.Close() : Exit For
+                                        Next
+                                    End Sub
+            closer.Start()
+            Click(tab, button)
+        End Using
+        Return title
+    End Function
+
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
         ' Lets the read threads finish their last calls into the form.
         Dim timer As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()

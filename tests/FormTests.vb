@@ -17,6 +17,12 @@ Public Class FormTests
         Assert.Equal("10737", Form.txtFreqHex.Text)
         Assert.Equal("29F1", Form.txtFreqHexBin.Text)
         Assert.Equal("<402000><100064><4069F14000>", Form.txtSendData.Text)
+        ' Empty or non-numeric text leaves the command as it was.
+        Form.txtWaitTimeToControl.Text = ""
+        Form.txtFreq.Text = "x"
+        Assert.Equal("<402000><100064><4069F14000>", Form.txtSendData.Text)
+        Form.txtWaitTimeToControl.Text = "100"
+        Form.txtFreq.Text = "1000"
 
         Form.chkReset.Checked = True
         Form.chkTriangle.Checked = True

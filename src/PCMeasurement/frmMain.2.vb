@@ -99,6 +99,8 @@ Namespace PCMeasurement
                     'Failsafe in case the WinUsbClassGuid is wrong or the device isn't detected.
                     If (Success) Then
 
+                        ' A handle left from an earlier detection is closed before a new one opens.
+                        myWinUsbDevice.CloseDeviceHandle()
                         ' *** API function ***
                         RegisteredToReceiveDeviceNotifications = myWinUsbDevice.GetDeviceHandle(DevicePathNameArrayList.Item(0).ToString)
                         If (RegisteredToReceiveDeviceNotifications) Then
@@ -122,6 +124,8 @@ Namespace PCMeasurement
                         ' The device was detected.
                         ' Register to receive notifications if the device is removed or attached.
 
+                        ' An earlier registration is dropped, so each message arrives once.
+                        myDeviceManagement.StopReceivingDeviceNotifications(deviceNotificationHandle)
                         ' *** API function ***
                         RegisteredToReceiveDeviceNotifications = myDeviceManagement.RegisterForDeviceNotifications(myDevicePathName, frmMy.Handle, WinUsbClassGuid, _
                                                                                        deviceNotificationHandle)
@@ -344,7 +348,10 @@ Namespace PCMeasurement
                     Call ReadDataViaBulkTransfer()
 
                 Else
-                    ' Device wasn't detected; do nothing
+                    ' Device wasn't detected: no reply will restore the buttons or end a filter
+                    ' sweep's point, so both are done here.
+                    ButtonsOperation(True)
+                    stsフィルタ特性計測状態 = enumフィルタ特性計測状態.計測失敗
                 End If
 
             Catch ex As Exception
@@ -416,6 +423,10 @@ Namespace PCMeasurement
                 MyMarshalToForm("AddItemToListBox", "The attempt to read bulk data has failed.")
                 ' Clearing the flag makes the next send search for the device again.
                 myDeviceDetected = False
+                ' No reply will be parsed, so a filter sweep's point fails and the measurement
+                ' buttons come back here.
+                stsフィルタ特性計測状態 = enumフィルタ特性計測状態.計測失敗
+                Invoke(New Action(Of Boolean)(AddressOf ButtonsOperation), True)
             End If
 
             ' Enable the command button.
@@ -780,12 +791,11 @@ Namespace PCMeasurement
 
         End Sub
         Private Sub MakeFreqSendMessage()
-            ' Empty fields leave txtSendData unchanged. Non-empty text that is not numeric still
-            ' reaches CDbl and throws.
-            If txtFreq.Text.Length = 0 Then
+            ' Empty or non-numeric fields leave txtSendData unchanged.
+            If Not IsNumeric(txtFreq.Text) Then
                 Exit Sub
             End If
-            If txtMasterClock.Text.Length = 0 Then
+            If Not IsNumeric(txtMasterClock.Text) Then
                 Exit Sub
             End If
 
@@ -806,6 +816,7 @@ Namespace PCMeasurement
                 txtFreqHexBin.Text = Hex(lngFreqHex)
 
                 If chkControlOut.Checked Then
+                    If Not IsNumeric(txtWaitTimeToControl.Text) Then Exit Sub
                     'コントロールレジスタ
                     '<402001200><103F0FF>
                     strSendMessage = "<402" & IIf(chkReset.Checked, "1", "0").ToString & "0"
@@ -855,6 +866,7 @@ Namespace PCMeasurement
             Dim strSendMessage As String
             Try
 
+                If Not IsNumeric(txt計測待機.Text) Then Exit Sub
                 strSendMessage = "<7F><10"
                 ' The wait value is truncated to its low four hex digits in the same way as the
                 ' control wait time.
@@ -974,6 +986,13 @@ Namespace PCMeasurement
 
                     ' Resets any zoom so the new curve is shown fully.
                     grp周波数データ分布.RestoreScale(grp周波数データ分布.GraphPane)
+
+                    ' No plotted bin has a sample when every code fell in bins 0 to 14 or in no bin.
+                    If maxIndex = 0 Then
+                        txtHex最多.Text = "データなし"
+                        txt計測結果.Text = "データなし"
+                        Exit Sub
+                    End If
 
                     ' Because bin k's upper bound is table(k-1), this shows the upper boundary of
                     ' the most populated bin.

@@ -136,10 +136,11 @@ Partial Friend Class frmMain
         Dim sSendData As String
         Try
             If chkPRSET.Checked Then
+                ' Empty or non-numeric text leaves the command unchanged.
+                If Not IsNumeric(txtPRESTIME.Text) Then Exit Sub
                 sSendData = "<508><500><10"
-                ' CInt throws on non-numeric text. The hex is padded to four digits: 100 gives
-                ' "0064", so the command is "<100064>". Only the low four digits remain, so 70000
-                ' (11170 hex) gives "1170".
+                ' The hex is padded to four digits: 100 gives "0064", so the command is
+                ' "<100064>". Only the low four digits remain, so 70000 (11170 hex) gives "1170".
                 sSendData = sSendData & Microsoft.VisualBasic.Right("0000" & Hex(CInt(txtPRESTIME.Text)), 4) & ">"
             Else
                 sSendData = ""
@@ -179,15 +180,23 @@ Partial Friend Class frmMain
             Dim lowerF As Double
             Dim higherF As Double
             Dim rate As Double
-            ' The boxes are in kHz and are converted to Hz here. Non-numeric text makes CDbl
-            ' throw.
+            If Not (IsNumeric(txt下限周波数.Text) And IsNumeric(txt上限周波数.Text) And IsNumeric(txt計測密度倍率.Text)) Then
+                MsgBox("計測周波数と計測密度倍率には数値を入力してください。", _
+                       MsgBoxStyle.Critical, "計測に失敗しました。")
+                Exit Sub
+            End If
+            ' The boxes are in kHz and are converted to Hz here.
             lowerF = CDbl(txt下限周波数.Text) * 1000
             higherF = CDbl(txt上限周波数.Text) * 1000
             rate = CDbl(txt計測密度倍率.Text)
-            ' The frequency grows by multiplication, so a rate of 1 or less would never pass the
-            ' upper limit. Equal limits give a single point.
+            ' The frequency grows by multiplication, so a rate of 1 or less, or a lower limit of 0
+            ' or less, would never pass the upper limit. Equal limits give a single point.
             If rate <= 1 Then
                 MsgBox("計測密度は1以上のでなければ計測できません。", _
+                       MsgBoxStyle.Critical, "計測に失敗しました。")
+                Exit Sub
+            ElseIf lowerF <= 0 Then
+                MsgBox("計測下限周波数は0より大きくなければ計測できません。", _
                        MsgBoxStyle.Critical, "計測に失敗しました。")
                 Exit Sub
             ElseIf higherF < lowerF Then
@@ -235,8 +244,9 @@ Partial Friend Class frmMain
             Dim dDaikei As Double = 0
             Dim dTrans As Double = 0
             For Each rec In aryフィルタ特性計測結果
-                ' Points whose raw output reading is 12 or less are left out of both curves.
-                If (rec.フィルタ出力電圧) > 12 Then
+                ' Points whose raw output reading is 12 or less, or whose input reading is 0, are
+                ' left out of both curves.
+                If (rec.フィルタ出力電圧) > 12 And rec.フィルタ入力電圧 > 0 Then
                     Try
                         ' When 位相 is 0, dDaikei keeps the previous point's value (0 for the first
                         ' point). Example: 周波数 1000 and 位相 1000 give 360.
@@ -245,8 +255,7 @@ Partial Friend Class frmMain
                         End If
                     Catch ex As Exception
                     End Try
-                    ' This is a ratio of raw readings, e.g. 200 / 400 = 0.5. The output exceeds 12
-                    ' here, so a zero input reading gives +Infinity rather than an exception.
+                    ' This is a ratio of raw readings, e.g. 200 / 400 = 0.5.
                     dTrans = (rec.フィルタ出力電圧) / (rec.フィルタ入力電圧)
                     mylist.Add(rec.周波数, dTrans)
                     phaseList.Add(rec.周波数, dDaikei)
