@@ -1,5 +1,4 @@
 Imports System.Text
-Imports System.IO
 Imports PCmeasure.WinUsbDemo
 Imports ZedGraph
 
@@ -161,8 +160,6 @@ Namespace PCMeasurement
         End Function
         Private Sub InitializeDisplay()
 
-            Dim Buffer As String = ""
-
             Try
                 ' This only warns; startup continues on older systems.
                 If Not myWinUsbDevice.IsWindowsXpOrLater Then
@@ -184,8 +181,6 @@ Namespace PCMeasurement
 
             Try
                 Dim myUpdateUIDelegate As New MarshalToForm(AddressOf AccessForm)
-                ' Invoke waits for the UI thread to run AccessForm, and exceptions from it come
-                ' back to this caller.
                 Invoke(myUpdateUIDelegate, args)
 
             Catch ex As Exception
@@ -402,7 +397,7 @@ Namespace PCMeasurement
             Dim MyASCIIEncoding As New ASCIIEncoding
             Dim ReadBuffer() As Byte
             Dim ReceivedText As String = ""
-            Dim Success As Boolean = Nothing
+            Dim Success As Boolean
 
             ReadBuffer = Nothing
 
@@ -415,7 +410,6 @@ Namespace PCMeasurement
             ' Were the read and end operations successful?
 
             If ar.IsCompleted And Success Then
-                ' ASCII decoding turns any byte above 127 into "?".
                 ReceivedText = MyASCIIEncoding.GetString(ReadBuffer)
 
                 AnalizeReceiveData(ReceivedText)
@@ -769,8 +763,6 @@ Namespace PCMeasurement
 
             Call ButtonsOperation(False)
             sts通信ステータス = enum画面.正弦波出力
-            Dim f(2048) As Double
-            Dim i As Integer = 0
             Dim j As Integer = 0
             For j = 0 To 1023
                 ' Setting txtFreq raises TextChanged, which rebuilds txtSendData before the send
@@ -819,8 +811,8 @@ Namespace PCMeasurement
                     If Not IsNumeric(txtWaitTimeToControl.Text) Then Exit Sub
                     'コントロールレジスタ
                     '<402001200><103F0FF>
-                    strSendMessage = "<402" & IIf(chkReset.Checked, "1", "0").ToString & "0"
-                    strSendMessage = strSendMessage & IIf(chkTriangle.Checked, "2", "0").ToString & "><10"
+                    strSendMessage = "<402" & If(chkReset.Checked, "1", "0") & "0"
+                    strSendMessage = strSendMessage & If(chkTriangle.Checked, "2", "0") & "><10"
                     ' Right keeps only the last four hex digits, so the wait time is sent as its
                     ' low 16 bits.
                     strSendMessage = strSendMessage & Microsoft.VisualBasic.Right("0000" & Hex(CInt(txtWaitTimeToControl.Text)), 4) & ">"
@@ -925,7 +917,6 @@ Namespace PCMeasurement
                     Dim dataTemp(UBound(周波数分布参照テーブル)) As Integer
 
                     datacnt = 0
-                    receiveOneData = ""
                     lst受信生データ.Items.Clear()
                     Do
                         ' Each sample is 8 hex characters, starting after a 3-character header

@@ -50,7 +50,6 @@ Partial Friend Class frmMain
             Else
                 '正常データ
                 If receiveText.Substring(0, 2) = "<3" Then
-                    shex = ""
                     ' The reply needs at least 7 characters. A shorter "<3" reply throws here, and
                     ' the exception goes to the caller.
                     shex = receiveText.Substring(3, 4)
@@ -267,7 +266,7 @@ Partial Friend Class frmMain
             myCurve = grpフィルタ特性.GraphPane.AddCurve("", mylist, Color.Black, ZedGraph.SymbolType.Diamond)
             With myCurve
                 .Color = Color.MediumOrchid
-                .Line.Fill = New ZedGraph.Fill(Color.Goldenrod, Color.Transparent, 90S)
+                .Line.Fill = New ZedGraph.Fill(Color.Goldenrod, Color.Transparent, 90.0F)
                 .Line.Width = 3
                 .Line.SmoothTension = 0.5      'ラインの滑らかさ。
                 .Line.IsSmooth = True
@@ -280,7 +279,7 @@ Partial Friend Class frmMain
             myCurve = grpフィルタ特性.GraphPane.AddCurve("", phaseList, Color.Black, ZedGraph.SymbolType.Square)
             With myCurve
                 .Color = Color.Purple
-                .Line.Fill = New ZedGraph.Fill(Color.Yellow, Color.Transparent, 90S)
+                .Line.Fill = New ZedGraph.Fill(Color.Yellow, Color.Transparent, 90.0F)
                 .Line.Width = 3
                 .Line.SmoothTension = 0.5      'ラインの滑らかさ。
                 .Line.IsSmooth = True
@@ -329,7 +328,6 @@ Partial Friend Class frmMain
                 If receiveText.Substring(0, 3) = "<71" Then
                     count = 0
                     iPartCount = 0
-                    sHex = ""
                     dTotalValue = 0
                     MastClk = 0
                     Do
@@ -389,11 +387,10 @@ Partial Friend Class frmMain
             Else
                 '正常データ
                 If receiveText.Substring(0, 3) = "<30" Then
-                    shex = ""
                     ' The reply needs at least 7 characters. Otherwise Substring throws and the
                     ' point fails.
                     shex = receiveText.Substring(3, 4)
-                    dat計測結果一回分.フィルタ入力電圧 = CDbl(Val("&h" & shex & "&"))
+                    dat計測結果一回分.フィルタ入力電圧 = Val("&h" & shex & "&")
                     txtResultValue.Text = txtResultValue.Text & "フィルタ入力電圧=" & dat計測結果一回分.フィルタ入力電圧.ToString & ":" & receiveText & vbCr
                     '出力電圧測定
                     stsフィルタ特性計測状態 = enumフィルタ特性計測状態.フィルタ出力電圧測定
@@ -418,9 +415,8 @@ Partial Friend Class frmMain
             Else
                 '正常データ
                 If receiveText.Substring(0, 3) = "<31" Then
-                    shex = ""
                     shex = receiveText.Substring(3, 4)
-                    dat計測結果一回分.フィルタ出力電圧 = CDbl(Val("&h" & shex & "&"))
+                    dat計測結果一回分.フィルタ出力電圧 = Val("&h" & shex & "&")
                     txtResultValue.Text = txtResultValue.Text & "フィルタ出力電圧=" & dat計測結果一回分.フィルタ出力電圧.ToString & ":" & receiveText & vbCrLf & vbCrLf
                     ' This ends the wait loop in cmdフィルタ特性計測開始_Click, which then stores the
                     ' record.
