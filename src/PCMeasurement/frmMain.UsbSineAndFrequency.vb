@@ -895,7 +895,7 @@ Namespace PCMeasurement
 
             Dim k As Integer
             Dim dblData As Double
-            Dim k1 As ZedGraph.PointPairList
+            Dim distributionList As ZedGraph.PointPairList
             Dim lngReceiveCode As Long
             Dim pointCurve As ZedGraph.LineItem
             Dim maxIndex As Integer
@@ -950,7 +950,7 @@ Namespace PCMeasurement
                         txt計測結果.Text = "データなし"
                         Exit Sub
                     End If
-                    k1 = New ZedGraph.PointPairList()
+                    distributionList = New ZedGraph.PointPairList()
                     maxIndex = 0
                     dblData = 0
                     ' Only bins 15 through 61 are plotted and searched for the peak. The X value
@@ -958,14 +958,14 @@ Namespace PCMeasurement
                     ' about 1.43 Hz, and bin 61 (2) plots at 12,000,000 Hz. Every X value is
                     ' positive, as the log axis requires.
                     For k = 15 To UBound(周波数分布参照テーブル)
-                        k1.Add(24000000 / 周波数分布参照テーブル(k), dataTemp(k))
+                        distributionList.Add(24000000 / 周波数分布参照テーブル(k), dataTemp(k))
                         If dataTemp(k) > dblData Then
                             maxIndex = k
                             dblData = dataTemp(k)
                         End If
                     Next
 
-                    pointCurve = grp周波数データ分布.GraphPane.AddCurve("", k1, Color.Black, ZedGraph.SymbolType.Diamond)
+                    pointCurve = grp周波数データ分布.GraphPane.AddCurve("", distributionList, Color.Black, ZedGraph.SymbolType.Diamond)
                     pointCurve.Line.Fill = New ZedGraph.Fill(Color.Red, Color.Transparent, 90.0F)
                     pointCurve.Line.Width = 3.0F
                     pointCurve.Line.SmoothTension = 0.5F

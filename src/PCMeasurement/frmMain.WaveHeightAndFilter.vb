@@ -240,24 +240,24 @@ Partial Friend Class frmMain
             Dim phaseList As New ZedGraph.PointPairList()
             Dim myCurve As ZedGraph.LineItem
             Dim rec As struct計測一回分
-            Dim dDaikei As Double = 0
+            Dim dPhaseDegree As Double = 0
             Dim dTrans As Double = 0
             For Each rec In aryフィルタ特性計測結果
                 ' Points whose raw output reading is 12 or less, or whose input reading is 0, are
                 ' left out of both curves.
                 If (rec.フィルタ出力電圧) > 12 And rec.フィルタ入力電圧 > 0 Then
                     Try
-                        ' When 位相 is 0, dDaikei keeps the previous point's value (0 for the first
+                        ' When 位相 is 0, dPhaseDegree keeps the previous point's value (0 for the first
                         ' point). Example: 周波数 1000 and 位相 1000 give 360.
                         If rec.位相 > 0 Then
-                            dDaikei = (rec.周波数 / rec.位相) * 360
+                            dPhaseDegree = (rec.周波数 / rec.位相) * 360
                         End If
                     Catch ex As Exception
                     End Try
                     ' This is a ratio of raw readings, e.g. 200 / 400 = 0.5.
                     dTrans = (rec.フィルタ出力電圧) / (rec.フィルタ入力電圧)
                     mylist.Add(rec.周波数, dTrans)
-                    phaseList.Add(rec.周波数, dDaikei)
+                    phaseList.Add(rec.周波数, dPhaseDegree)
                 End If
             Next
 
